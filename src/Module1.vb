@@ -73,11 +73,9 @@ Module Module1
     Public Function GetCommandLineArgs() As String()
         Try
             Dim args() As String
-            Dim separator As String
             Dim commandLine As String
 
-            Const sep_char As String = "/"
-            separator = sep_char
+            Const separator As String = "/"
             ' Command$ holds only the arguments, not the program path.
             commandLine = Command$()
             ' Split always yields at least one element, so index 0 exists even for an empty
