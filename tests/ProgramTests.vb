@@ -8,13 +8,20 @@ Public Class ProgramTests
         start.ArgumentList.Add("--trace=M:System.Diagnostics.Process:Start")
         start.ArgumentList.Add(Path.GetFullPath(exe))
         If argument IsNot Nothing Then start.ArgumentList.Add(argument)
-        Using program = Process.Start(start)
-            Dim errors = program.StandardError.ReadToEndAsync()
-            output = program.StandardOutput.ReadToEnd()
-            Assert.True(program.WaitForExit(60000), "the program did not end")
-            Assert.Equal(0, program.ExitCode)
-            output &= errors.Result
-        End Using
+        ' Now and then Mono's single-instance start-up cannot open the X display and crashes before
+        ' the program runs; such a start is tried again, at most three times in all.
+        Dim exitCode, attempts As Integer
+        Do
+            Using program = Process.Start(start)
+                Dim errors = program.StandardError.ReadToEndAsync()
+                output = program.StandardOutput.ReadToEnd()
+                Assert.True(program.WaitForExit(60000), "the program did not end")
+                exitCode = program.ExitCode
+                output &= errors.Result
+            End Using
+            attempts += 1
+        Loop While exitCode <> 0 AndAlso output.Contains("Could not open display") AndAlso attempts < 3
+        Assert.Equal(0, exitCode)
         Dim handed = Regex.Match(output, "ENTER: System\.Diagnostics\.Process:Start \(string\)\(\[STRING:0x[0-9a-f]+:(.*)\]\)")
         Return If(handed.Success, handed.Groups(1).Value, Nothing)
     End Function
